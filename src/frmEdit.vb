@@ -179,6 +179,7 @@ Public Class frmEdit
         Try
 
             Call PopulateControls(lItem)
+            FormOK = False
             ' Blocks until the dialog closes; FormOK is set by the button handlers while it is
             ' open.
             Me.ShowDialog(MyCallingForm)

@@ -252,9 +252,9 @@ Public Class frmMain
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         Try
             With Me.ListView1.SelectedItems(0)
-                ' Every subitem except the last one, Status, is overwritten with "DELETED" before
-                ' the save.
-                For i As Integer = 0 To ListView1.Columns.Count - 2
+                ' Every subitem except the last two, KeyID and Status, is overwritten with "DELETED"
+                ' before the save, so the save can still find the row by its KeyID.
+                For i As Integer = 0 To ListView1.Columns.Count - 3
                     .SubItems(i).Text = "DELETED"
                 Next
                 SaveTheList()
