@@ -209,10 +209,10 @@ Public Class frmMain
             tLI.SubItems.Add("N/A")
 
 
-            ' The row is added only when the edit form returns True, and it is not saved here; it
-            ' reaches the file with the next SaveTheList.
+            ' The row is added and saved only when the edit form returns True.
             If frmEdit.LoadTheForm(Me, tLI) Then
                 Me.ListView1.Items.Add(tLI)
+                SaveTheList()
             Else
                 'user cancelled this log.
             End If
@@ -355,8 +355,8 @@ Public Class frmMain
             ' Puts back the Enabled or Disabled text read before the run.
             lItem.SubItems(0).Text = tStatus
 
-            ' If the cycle, date or time cannot be read this becomes "", and the row then drops
-            ' out of timed runs.
+            ' If the cycle, date or time cannot be read, or the next date is not after now, this
+            ' becomes "", and the row then drops out of timed runs.
             lItem.SubItems(4).Text = GetMyNextRunDate(lItem)
 
             lItem.SubItems(20).Text = "Ran on " & Format(Now, "yyyy-MM-dd HH:mm:ss")
@@ -418,8 +418,9 @@ Public Class frmMain
                                                         lItem.SubItems(16).Text = "True")
 
 
-            ' Same format as Next Run, so ShowNetTaskToRun can parse it back with CDate.
-            GetMyNextRunDate = Format(tNext, "yyyy-MM-dd HH:mm:ss")
+            ' Same format as Next Run, so ShowNetTaskToRun can parse it back with CDate. A date
+            ' that is not after now, such as a past Once date, stays "" so the row is not run again.
+            If tNext > Now Then GetMyNextRunDate = Format(tNext, "yyyy-MM-dd HH:mm:ss")
 
         Catch ex As Exception
             Debug.Print(ex.Message)
