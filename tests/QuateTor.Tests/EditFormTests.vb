@@ -3,9 +3,7 @@ Imports System.IO
 
 Public Class EditFormTests
     Private Shared Sub EditFirstTask(act As Action(Of frmEdit))
-        WriteTasks(Task("K1", "A"))
-        Dim f = OpenMain()
-        f.ListView1.Items(0).Selected = True
+        Dim f = OpenMainWithOneTaskSelected()
         WhenShown(Of frmEdit)(Sub(d)
                                   act(d)
                                   d.cmdCancel.PerformClick()

@@ -30,6 +30,14 @@ Module Helpers
         Return f
     End Function
 
+    ''' <summary>Opens frmMain on a single task, A with key K1, and selects it.</summary>
+    Public Function OpenMainWithOneTaskSelected() As frmMain
+        WriteTasks(Task("K1", "A"))
+        Dim f = OpenMain()
+        f.ListView1.Items(0).Selected = True
+        Return f
+    End Function
+
     Public Function Column(f As frmMain, i As Integer) As String()
         Return f.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(i).Text).ToArray()
     End Function

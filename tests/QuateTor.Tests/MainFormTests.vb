@@ -53,9 +53,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub EditSavesTheNameAndAnEmptyNameKeepsTheDialogOpen()
-        WriteTasks(Task("K1", "A"))
-        Dim f = OpenMain()
-        f.ListView1.Items(0).Selected = True
+        Dim f = OpenMainWithOneTaskSelected()
         Dim stillOpen As Boolean, boxColor As Color
         WhenShown(Of frmEdit)(Sub(d)
                                   d.txtTaskName.Text = ""
@@ -87,9 +85,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub DuplicateAppendsACopyWithANewKey()
-        WriteTasks(Task("K1", "A"))
-        Dim f = OpenMain()
-        f.ListView1.Items(0).Selected = True
+        Dim f = OpenMainWithOneTaskSelected()
         f.DuplicateToolStripMenuItem.PerformClick()
         Dim rows = SavedTasks()
         Assert.Equal({"A", "A"}, rows.Select(Function(r) r(ScheduleList_Enum.TaskName)))
@@ -112,9 +108,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub ExecuteNowRunsTheProgramAndStoresItsResult()
-        WriteTasks(Task("K1", "A"))
-        Dim f = OpenMain()
-        f.ListView1.Items(0).Selected = True
+        Dim f = OpenMainWithOneTaskSelected()
         f.ExecuteNowToolStripMenuItem.PerformClick()
         Dim row = SavedTasks()(0)
         Assert.Equal("0", row(ScheduleList_Enum.ReturnCode))
@@ -126,9 +120,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub EnableAndDisableAreSavedAndADisabledRowIsGrey()
-        WriteTasks(Task("K1", "A"))
-        Dim f = OpenMain()
-        f.ListView1.Items(0).Selected = True
+        Dim f = OpenMainWithOneTaskSelected()
         f.DisableToolStripMenuItem.PerformClick()
         Assert.Equal("Disabled", SavedTasks()(0)(ScheduleList_Enum.Enabled))
         Assert.Equal(Color.Gray, f.ListView1.Items(0).ForeColor)
