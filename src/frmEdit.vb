@@ -77,6 +77,9 @@ Public Class frmEdit
 
         Catch ex As Exception
             System.Diagnostics.Debug.Print(ex.Message)
+            ' Back on, so the next-run label still follows the controls after a bad stored value.
+            mbOkToLook = True
+            Call GetNextRunDate()
         End Try
     End Sub
 

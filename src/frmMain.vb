@@ -128,8 +128,10 @@ Public Class frmMain
                         End If
                     Else
                         If NextDate <= MyNow And tLI.SubItems(0).Text = "Enabled" Then
-                            ' RunMyListItem saves and reloads ListView1 before it returns.
+                            ' RunMyListItem saves and reloads ListView1 before it returns, so the
+                            ' rest of this pass would see stale rows; the next tick goes on.
                             RunMyListItem(tLI)
+                            Exit For
                         End If
                     End If
                 End If
@@ -375,7 +377,8 @@ Public Class frmMain
         Try
             For Each tLI As ListViewItem In ListView1.Items
                 If tLI.SubItems(19).Text = lItem.SubItems(19).Text Then
-                    tLI = CType(lItem.Clone, ListViewItem)
+                    ListView1.Items(tLI.Index) = CType(lItem.Clone, ListViewItem)
+                    Exit For
                 End If
             Next
             UpdateMyListItem = True

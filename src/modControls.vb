@@ -72,8 +72,8 @@ Module modControls
     End Sub
 
     ''' <summary>
-    ''' Compares by index against a snapshot list and returns True on the first differing item or
-    ''' subitem text, or on any exception, such as the snapshot having fewer items.
+    ''' Compares by index against a snapshot list and returns True when the item counts differ, on
+    ''' the first differing item or subitem text, or on any exception.
     ''' </summary>
     Public Function MyListviewChanged(ByRef MyListview As ListView, ByRef MyListviewCompare As ListView) As Boolean
 
@@ -81,6 +81,7 @@ Module modControls
         MyListviewChanged = True
 
         Try
+            If MyListview.Items.Count <> MyListviewCompare.Items.Count Then Exit Try
             'go thru the listview and compare all items
             For i As Integer = 0 To MyListview.Items.Count - 1
 

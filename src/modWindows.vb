@@ -55,7 +55,7 @@ Module modWindows
         'Set the UseShellExecute flag so that we can redirect the output.
         Dim bRunMyProccess As Boolean = False
         Dim psi As System.Diagnostics.ProcessStartInfo
-        Dim proc As System.Diagnostics.Process
+        Dim proc As System.Diagnostics.Process = Nothing
         Try
 
             psi = New System.Diagnostics.ProcessStartInfo
@@ -68,22 +68,29 @@ Module modWindows
             psi.WorkingDirectory = sWorkingDir
             If sArguments <> "" Then psi.Arguments = sArguments
 
-            psi.WindowStyle = ProcessWindowStyle.Normal
+            If bShowWindows Then
+                psi.WindowStyle = ProcessWindowStyle.Normal
+            Else
+                psi.WindowStyle = ProcessWindowStyle.Hidden
+                psi.CreateNoWindow = True
+            End If
 
             proc = System.Diagnostics.Process.Start(psi)
-
-            If bWait Then
-                ' Without a timeout, this blocks the calling thread until the child exits.
-                proc.WaitForExit()
-            End If
 
             ' True means only that the process started. A failure while reading its output still
             ' returns True, with the exception message in sReturnText.
             bRunMyProccess = True
 
             ' ReadToEnd returns only when the child closes its standard output, so this waits even
-            ' when bWait is False.
+            ' when bWait is False. It comes before the wait, so a child that writes more than the
+            ' pipe holds is never left blocked on a full pipe.
             sReturnText = proc.StandardOutput.ReadToEnd
+
+            If bWait Then
+                ' Without a timeout, this blocks the calling thread until the child exits.
+                proc.WaitForExit()
+            End If
+
             sReturnCode = proc.ExitCode.ToString
 
         Catch ex As Exception
@@ -91,6 +98,8 @@ Module modWindows
             ' On failure the caller gets False and the message here, while sReturnCode keeps the
             ' value it was passed in.
             sReturnText = ex.Message
+        Finally
+            If proc IsNot Nothing Then proc.Dispose()
         End Try
 
         Return bRunMyProccess

@@ -76,20 +76,22 @@ Module modXML
             fi = Nothing
 
             If ReadMyXMLFile(ds) Then
+                ListviewToXml = True
 
                 ' Items are merged by KeyID. Rows whose KeyID is no longer in the list are kept in
                 ' the file.
                 For Each mItem As ListViewItem In MyListView.Items
                     If AddOrUpdateMyTable(ds, mItem) Then
                         'Good
+                    Else
+                        ' The other items are still written, but the result is False.
+                        ListviewToXml = False
                     End If
                 Next
 
                 ' Rows removed with Delete are left out of the written file.
                 ds.WriteXml(msPathOfXMLFile)
             End If
-
-            ListviewToXml = True
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -173,13 +175,13 @@ Module modXML
             ds.ReadXml(msPathOfXMLFile)
 
             ' A file that parses but yields no table is replaced by the blank template and read
-            ' again.
+            ' once more; if that still gives no table, the read fails.
             If ds.Tables.Count = 0 Then
                 GenerateBlankXML(msPathOfXMLFile)
-                ReadMyXMLFile(ds)
+                ds.ReadXml(msPathOfXMLFile)
             End If
 
-            ReadMyXMLFile = True
+            ReadMyXMLFile = ds.Tables.Count > 0
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -229,7 +231,7 @@ Module modXML
             Dim iSource As Byte() =
                 New System.Text.UTF8Encoding(True).GetBytes(MyXMLContent)
             Dim fi As IO.FileInfo = New IO.FileInfo(sFile)
-            Dim fs As IO.FileStream = fi.OpenWrite
+            Dim fs As IO.FileStream = fi.Create
             'Write it out
             fs.Write(iSource, 0, iSource.Length)
             'Close the file for reading by others

@@ -116,6 +116,17 @@ Public Class MainFormTests
         Assert.Equal(Format(Now, "yyyy-MM-dd"), Left(row(ScheduleList_Enum.LastRan), 10))
         Assert.StartsWith("Ran on " & Format(Now, "yyyy-MM-dd"), row(ScheduleList_Enum.Status))
         f.Close()
+        Dim big = Task("K1", "Big")
+        big(ScheduleList_Enum.ExePath) = "/usr/bin/timeout"
+        big(ScheduleList_Enum.Arguments) = "5 seq 30000"
+        WriteTasks(big)
+        f = OpenMain()
+        f.ListView1.Items(0).Selected = True
+        f.ExecuteNowToolStripMenuItem.PerformClick()
+        row = SavedTasks()(0)
+        Assert.Equal("0", row(ScheduleList_Enum.ReturnCode))
+        Assert.EndsWith("29999" & vbLf & "30000", row(ScheduleList_Enum.ReturnedText).Trim())
+        f.Close()
     End Sub
 
     <Fact>
@@ -151,6 +162,7 @@ Public Class MainFormTests
         Assert.Equal("0", row(ScheduleList_Enum.ReturnCode))
         Dim nextRun = Format(Today.AddDays(If(runAt.Date < Today, 0, 1)).Add(runAt.TimeOfDay), "yyyy-MM-dd HH:mm:ss")
         Assert.Equal(nextRun, row(ScheduleList_Enum.NextRun))
+        Tick(f)
         Assert.Equal("Due @ " & nextRun, f.lblNextToRun.Text)
         f.StopToolStripMenuItem.PerformClick()
         Assert.False(f.Timer1.Enabled)
@@ -183,5 +195,22 @@ Public Class MainFormTests
         f = OpenMain()
         Assert.Equal({"Double-Click Me"}, Column(f, 1))
         f.Close()
+        File.WriteAllText(XmlPath, "<Table />")
+        Using New FileStream(XmlPath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            f = OpenMain()
+        End Using
+        Assert.Empty(f.ListView1.Items)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListChangeIsSeenWhenRowsAreRemovedFromTheEnd()
+        Dim current As New ListView, snapshot As New ListView
+        current.Items.Add("A")
+        current.Items.Add("B")
+        modControls.CloneMyListView(current, snapshot)
+        current.Items.RemoveAt(1)
+        Assert.True(modControls.MyListviewChanged(current, snapshot))
+        Assert.False(modControls.MyListviewChanged(current, snapshot))
     End Sub
 End Class
