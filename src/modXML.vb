@@ -76,7 +76,7 @@ Module modXML
             fi = Nothing
 
             If ReadMyXMLFile(ds) Then
-                ListviewToXml = True
+                Dim bAllSaved As Boolean = True
 
                 ' Items are merged by KeyID. Rows whose KeyID is no longer in the list are kept in
                 ' the file.
@@ -85,12 +85,13 @@ Module modXML
                         'Good
                     Else
                         ' The other items are still written, but the result is False.
-                        ListviewToXml = False
+                        bAllSaved = False
                     End If
                 Next
 
                 ' Rows removed with Delete are left out of the written file.
                 ds.WriteXml(msPathOfXMLFile)
+                ListviewToXml = bAllSaved
             End If
 
         Catch ex As Exception
