@@ -23,14 +23,14 @@ Public Class frmEdit
     Private Sub PopulateControls(ByRef lItem As ListViewItem)
         Try
             mbOkToLook = False
-            Me.rbEnabled.Checked = (lItem.SubItems(0).Text = "Enabled")
-            Me.rbDisabled.Checked = (lItem.SubItems(0).Text = "Disabled")
-            Me.txtTaskName.Text = lItem.SubItems(1).Text
-            Me.txtTask.Text = lItem.SubItems(6).Text
-            Me.txtArguments.Text = lItem.SubItems(3).Text
+            Me.rbEnabled.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Enabled")
+            Me.rbDisabled.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Disabled")
+            Me.txtTaskName.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.TaskName).Text
+            Me.txtTask.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.ExePath).Text
+            Me.txtArguments.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.Arguments).Text
             ' An unknown or empty letter matches no case and leaves the Daily default from the
             ' designer checked.
-            Select Case lItem.SubItems(7).Text
+            Select Case lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text
                 Case "O"
                     Me.rbOnce.Checked = True
                 Case "D"
@@ -40,35 +40,35 @@ Public Class frmEdit
                 Case "M"
                     Me.rbMonthly.Checked = True
             End Select
-            Select Case lItem.SubItems(8).Text
+            Select Case lItem.SubItems(modPrograms.ScheduleList_Enum.DateOnly).Text
                 Case ""
                     ' An empty date column falls back to today.
                     Me.dpDate.Value = DateValue(Now)
                 Case Else
-                    Me.dpDate.Value = CType(lItem.SubItems(8).Text, DateTime)
+                    Me.dpDate.Value = CType(lItem.SubItems(modPrograms.ScheduleList_Enum.DateOnly).Text, DateTime)
             End Select
-            Select Case lItem.SubItems(9).Text
+            Select Case lItem.SubItems(modPrograms.ScheduleList_Enum.TimeOnly).Text
                 Case ""
                     Me.dpTime.Value = Now
                 Case Else
                     ' dpTime has MinDate 2001-01-01, so the stored time gets that date in front to
                     ' give a value the picker accepts; only the time part is used.
-                    Me.dpTime.Value = CType("2001/01/01 " & lItem.SubItems(9).Text, DateTime)
+                    Me.dpTime.Value = CType("2001/01/01 " & lItem.SubItems(modPrograms.ScheduleList_Enum.TimeOnly).Text, DateTime)
             End Select
-            Me.chkSunday.Checked = (lItem.SubItems(10).Text = "True")
-            Me.chkMonday.Checked = (lItem.SubItems(11).Text = "True")
-            Me.chkTuesday.Checked = (lItem.SubItems(12).Text = "True")
-            Me.chkWednesday.Checked = (lItem.SubItems(13).Text = "True")
-            Me.chkThursday.Checked = (lItem.SubItems(14).Text = "True")
-            Me.chkFriday.Checked = (lItem.SubItems(15).Text = "True")
-            Me.chkSaturday.Checked = (lItem.SubItems(16).Text = "True")
+            Me.chkSunday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnSundays).Text = "True")
+            Me.chkMonday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnMondays).Text = "True")
+            Me.chkTuesday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnTuesdays).Text = "True")
+            Me.chkWednesday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnWednesdays).Text = "True")
+            Me.chkThursday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnThursdays).Text = "True")
+            Me.chkFriday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnFridays).Text = "True")
+            Me.chkSaturday.Checked = (lItem.SubItems(modPrograms.ScheduleList_Enum.OnSaturdays).Text = "True")
 
             ' The next-run column is not read; GetNextRunDate below works it out again from the
             ' loaded schedule.
-            Me.lblLastRunDate.Text = lItem.SubItems(5).Text
-            Me.txtReturnedText.Text = lItem.SubItems(18).Text
-            Me.lblKeyID.Text = lItem.SubItems(19).Text
-            Me.lblProcessName.Text = lItem.SubItems(2).Text
+            Me.lblLastRunDate.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.LastRan).Text
+            Me.txtReturnedText.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.ReturnedText).Text
+            Me.lblKeyID.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.KeyID).Text
+            Me.lblProcessName.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.ProcessName).Text
 
             ' Must come back on before the call below, or GetNextRunDate does nothing and the
             ' next-run label keeps its old text.
@@ -90,83 +90,83 @@ Public Class frmEdit
         Try
 
             If Me.rbEnabled.Checked Then
-                lItem.SubItems(0).Text = "Enabled"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Enabled"
             Else
-                lItem.SubItems(0).Text = "Disabled"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Disabled"
             End If
-            lItem.SubItems(1).Text = Me.txtTaskName.Text
-            lItem.SubItems(6).Text = Me.txtTask.Text
-            lItem.SubItems(3).Text = Me.txtArguments.Text
-            lItem.SubItems(2).Text = Me.lblProcessName.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.TaskName).Text = Me.txtTaskName.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.ExePath).Text = Me.txtTask.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.Arguments).Text = Me.txtArguments.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.ProcessName).Text = Me.lblProcessName.Text
 
             ' Uses the same O, D, W and M letters that PopulateControls reads, so a saved item
             ' reopens with the same choice.
             If Me.rbOnce.Checked Then
-                lItem.SubItems(7).Text = "O"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "O"
             End If
 
             If Me.rbDaily.Checked Then
-                lItem.SubItems(7).Text = "D"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "D"
             End If
 
             If Me.rbWeekly.Checked Then
-                lItem.SubItems(7).Text = "W"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "W"
             End If
 
             If Me.rbMonthly.Checked Then
-                lItem.SubItems(7).Text = "M"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "M"
             End If
 
             ' Writes the date as yyyy/MM/dd and the time as HH:mm:ss, the forms PopulateControls
             ' parses on the next edit.
-            lItem.SubItems(8).Text = Format(DateValue(CType(Me.dpDate.Value, String)), "yyyy/MM/dd")
-            lItem.SubItems(9).Text = Format(TimeValue(CType(Me.dpTime.Value, String)), "HH:mm:ss")
+            lItem.SubItems(modPrograms.ScheduleList_Enum.DateOnly).Text = Format(DateValue(CType(Me.dpDate.Value, String)), "yyyy/MM/dd")
+            lItem.SubItems(modPrograms.ScheduleList_Enum.TimeOnly).Text = Format(TimeValue(CType(Me.dpTime.Value, String)), "HH:mm:ss")
 
             If Me.chkSunday.Checked Then
-                lItem.SubItems(10).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnSundays).Text = "True"
             Else
-                lItem.SubItems(10).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnSundays).Text = "False"
             End If
 
             If Me.chkMonday.Checked Then
-                lItem.SubItems(11).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnMondays).Text = "True"
             Else
-                lItem.SubItems(11).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnMondays).Text = "False"
             End If
 
             If Me.chkTuesday.Checked Then
-                lItem.SubItems(12).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnTuesdays).Text = "True"
             Else
-                lItem.SubItems(12).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnTuesdays).Text = "False"
             End If
 
             If Me.chkWednesday.Checked Then
-                lItem.SubItems(13).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnWednesdays).Text = "True"
             Else
-                lItem.SubItems(13).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnWednesdays).Text = "False"
             End If
 
             If Me.chkThursday.Checked Then
-                lItem.SubItems(14).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnThursdays).Text = "True"
             Else
-                lItem.SubItems(14).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnThursdays).Text = "False"
             End If
 
             If Me.chkFriday.Checked Then
-                lItem.SubItems(15).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnFridays).Text = "True"
             Else
-                lItem.SubItems(15).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnFridays).Text = "False"
             End If
 
             If Me.chkSaturday.Checked Then
-                lItem.SubItems(16).Text = "True"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnSaturdays).Text = "True"
             Else
-                lItem.SubItems(16).Text = "False"
+                lItem.SubItems(modPrograms.ScheduleList_Enum.OnSaturdays).Text = "False"
             End If
 
             ' Stores the next run exactly as GetNextRunDate last showed it.
-            lItem.SubItems(4).Text = Me.lblNextRunDate.Text
-            lItem.SubItems(5).Text = Me.lblLastRunDate.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.NextRun).Text = Me.lblNextRunDate.Text
+            lItem.SubItems(modPrograms.ScheduleList_Enum.LastRan).Text = Me.lblLastRunDate.Text
 
         Catch ex As Exception
             System.Diagnostics.Debug.Print(ex.Message)

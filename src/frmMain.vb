@@ -61,7 +61,7 @@ Public Class frmMain
             For Each tLI As ListViewItem In ListView1.Items
                 tLI.UseItemStyleForSubItems = True
                 ' Only the exact text "Disabled" greys a row; any other value is drawn black.
-                If tLI.SubItems(0).Text = "Disabled" Then
+                If tLI.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Disabled" Then
                     tLI.ForeColor = Drawing.Color.Gray
                 Else
                     tLI.ForeColor = Drawing.Color.Black
@@ -94,10 +94,10 @@ Public Class frmMain
         Try
             modXML.XmlToListview(Me.ListView1)
             SetListColors()
-            Dim tcea As New ColumnClickEventArgs(4)
+            Dim tcea As New ColumnClickEventArgs(modPrograms.ScheduleList_Enum.NextRun)
             ' Sorts on column 4, Next Run. Its "yyyy-MM-dd HH:mm:ss" text is zero padded, so an
             ' ordering by text is also an ordering by time.
-            modControls.SortMyListViewFromColumn(Me.ListView1, tcea, 4, True)
+            modControls.SortMyListViewFromColumn(Me.ListView1, tcea, modPrograms.ScheduleList_Enum.NextRun, True)
         Catch ex As Exception
             Debug.Print(ex.Message)
         Finally
@@ -115,19 +115,19 @@ Public Class frmMain
                 ' An empty Next Run is skipped, so a row whose next date could not be worked out
                 ' is never run by the timer. Text that CDate cannot parse, such as the "N/A" a new
                 ' row starts with, throws and ends this pass over the remaining rows.
-                If tLI.SubItems(4).Text = "" Then
+                If tLI.SubItems(modPrograms.ScheduleList_Enum.NextRun).Text = "" Then
                     'Dont worry about it.
                 Else
-                    NextDate = CDate(tLI.SubItems(4).Text)
-                    Dim tEnabled As Boolean = tLI.SubItems(0).Text = "Enabled"
+                    NextDate = CDate(tLI.SubItems(modPrograms.ScheduleList_Enum.NextRun).Text)
+                    Dim tEnabled As Boolean = tLI.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Enabled"
 
                     If NextDate > MyNow Then
                         If NextDate < MyNext And tEnabled Then
-                            lblNextToRun.Text = tLI.SubItems(1).Text & " @ " & tLI.SubItems(4).Text
+                            lblNextToRun.Text = tLI.SubItems(modPrograms.ScheduleList_Enum.TaskName).Text & " @ " & tLI.SubItems(modPrograms.ScheduleList_Enum.NextRun).Text
                             MyNext = NextDate
                         End If
                     Else
-                        If NextDate <= MyNow And tLI.SubItems(0).Text = "Enabled" Then
+                        If NextDate <= MyNow And tLI.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = "Enabled" Then
                             ' RunMyListItem saves and reloads ListView1 before it returns, so the
                             ' rest of this pass would see stale rows; the next tick goes on.
                             RunMyListItem(tLI)
@@ -275,7 +275,7 @@ Public Class frmMain
             Dim tKey As New modIdGeneration.KeyGenerator
             ' The clone copies KeyID as well, so a fresh 20-character key is set here;
             ' UpdateMyListItem finds rows by this key.
-            tLI.SubItems(19).Text = tKey.GenerateKey(20)
+            tLI.SubItems(modPrograms.ScheduleList_Enum.KeyID).Text = tKey.GenerateKey(20)
             Me.ListView1.Items.Add(tLI)
             SaveTheList()
         Catch ex As Exception
@@ -335,14 +335,14 @@ Public Class frmMain
         Dim tReturnResult As String = ""
         Dim tReturnText As String = ""
 
-        Dim tStatus As String = lItem.SubItems(0).Text
+        Dim tStatus As String = lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text
 
         Try
             'set the thing to currently running
-            lItem.SubItems(20).Text = "Running"
+            lItem.SubItems(modPrograms.ScheduleList_Enum.Status).Text = "Running"
 
-            Dim MyProccessEXE As String = lItem.SubItems(6).Text
-            Dim MyArgs As String = lItem.SubItems(3).Text
+            Dim MyProccessEXE As String = lItem.SubItems(modPrograms.ScheduleList_Enum.ExePath).Text
+            Dim MyArgs As String = lItem.SubItems(modPrograms.ScheduleList_Enum.Arguments).Text
 
             If modWindows.RunMyProccess(MyProccessEXE, MyArgs, True, True, "", tReturnResult, tReturnText) Then
                 RunMyListItem = True
@@ -350,18 +350,18 @@ Public Class frmMain
 
 
             ' Last Ran is stamped whether or not the process reported success.
-            lItem.SubItems(5).Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
-            lItem.SubItems(17).Text = tReturnResult
-            lItem.SubItems(18).Text = tReturnText
+            lItem.SubItems(modPrograms.ScheduleList_Enum.LastRan).Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+            lItem.SubItems(modPrograms.ScheduleList_Enum.ReturnCode).Text = tReturnResult
+            lItem.SubItems(modPrograms.ScheduleList_Enum.ReturnedText).Text = tReturnText
 
             ' Puts back the Enabled or Disabled text read before the run.
-            lItem.SubItems(0).Text = tStatus
+            lItem.SubItems(modPrograms.ScheduleList_Enum.Enabled).Text = tStatus
 
             ' If the cycle, date or time cannot be read, or the next date is not after now, this
             ' becomes "", and the row then drops out of timed runs.
-            lItem.SubItems(4).Text = GetMyNextRunDate(lItem)
+            lItem.SubItems(modPrograms.ScheduleList_Enum.NextRun).Text = GetMyNextRunDate(lItem)
 
-            lItem.SubItems(20).Text = "Ran on " & Format(Now, "yyyy-MM-dd HH:mm:ss")
+            lItem.SubItems(modPrograms.ScheduleList_Enum.Status).Text = "Ran on " & Format(Now, "yyyy-MM-dd HH:mm:ss")
 
             SaveTheList()
 
@@ -376,7 +376,7 @@ Public Class frmMain
         UpdateMyListItem = False
         Try
             For Each tLI As ListViewItem In ListView1.Items
-                If tLI.SubItems(19).Text = lItem.SubItems(19).Text Then
+                If tLI.SubItems(modPrograms.ScheduleList_Enum.KeyID).Text = lItem.SubItems(modPrograms.ScheduleList_Enum.KeyID).Text Then
                     ListView1.Items(tLI.Index) = CType(lItem.Clone, ListViewItem)
                     Exit For
                 End If
@@ -394,13 +394,13 @@ Public Class frmMain
         Try
             'daily, monthly, once, weekly, 
             'rundate, runtime:
-            If lItem.SubItems(7).Text = "D" Then
+            If lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "D" Then
                 tschedCycle = modSchedule.ScheduleCycle_enum.Daily
-            ElseIf lItem.SubItems(7).Text = "M" Then
+            ElseIf lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "M" Then
                 tschedCycle = modSchedule.ScheduleCycle_enum.Monthly
-            ElseIf lItem.SubItems(7).Text = "O" Then
+            ElseIf lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "O" Then
                 tschedCycle = modSchedule.ScheduleCycle_enum.Once
-            ElseIf lItem.SubItems(7).Text = "W" Then
+            ElseIf lItem.SubItems(modPrograms.ScheduleList_Enum.Cycle).Text = "W" Then
                 tschedCycle = modSchedule.ScheduleCycle_enum.Weekly
             Else
 
@@ -408,17 +408,17 @@ Public Class frmMain
 
             ' Date and time are rewritten into fixed formats, so a value that CDate cannot read
             ' throws and the result stays "".
-            Dim MyD As String = Format(CDate(lItem.SubItems(8).Text), "yyyy/MM/dd")
-            Dim MyT As String = Format(CDate(lItem.SubItems(9).Text), "HH:mm:ss")
+            Dim MyD As String = Format(CDate(lItem.SubItems(modPrograms.ScheduleList_Enum.DateOnly).Text), "yyyy/MM/dd")
+            Dim MyT As String = Format(CDate(lItem.SubItems(modPrograms.ScheduleList_Enum.TimeOnly).Text), "HH:mm:ss")
             Dim tNext As Date = modSchedule.NextRunDate(tschedCycle, _
                                                         MyD, MyT, _
-                                                        lItem.SubItems(10).Text = "True", _
-                                                        lItem.SubItems(11).Text = "True", _
-                                                        lItem.SubItems(12).Text = "True", _
-                                                        lItem.SubItems(13).Text = "True", _
-                                                        lItem.SubItems(14).Text = "True", _
-                                                        lItem.SubItems(15).Text = "True", _
-                                                        lItem.SubItems(16).Text = "True")
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnSundays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnMondays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnTuesdays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnWednesdays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnThursdays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnFridays).Text = "True", _
+                                                        lItem.SubItems(modPrograms.ScheduleList_Enum.OnSaturdays).Text = "True")
 
 
             ' Same format as Next Run, so ShowNetTaskToRun can parse it back with CDate. A date

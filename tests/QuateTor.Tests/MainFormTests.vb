@@ -9,8 +9,8 @@ Public Class MainFormTests
         Dim f = OpenMain()
         Assert.True(File.Exists(XmlPath))
         Assert.Equal(21, f.ListView1.Columns.Count)
-        Assert.Equal({"Disabled"}, Column(f, 0))
-        Assert.Equal({"Double-Click Me"}, Column(f, 1))
+        Assert.Equal({"Disabled"}, Column(f, ScheduleList_Enum.Enabled))
+        Assert.Equal({"Double-Click Me"}, Column(f, ScheduleList_Enum.TaskName))
         f.Close()
     End Sub
 
@@ -41,9 +41,9 @@ Public Class MainFormTests
                                   d.cmdSave.PerformClick()
                               End Sub)
         f.AddNewToolStripMenuItem.PerformClick()
-        Dim added = f.ListView1.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(1).Text = "New task")
-        Assert.Equal("/bin/true", added.SubItems(6).Text)
-        Assert.Equal(20, added.SubItems(19).Text.Length)
+        Dim added = f.ListView1.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(ScheduleList_Enum.TaskName).Text = "New task")
+        Assert.Equal("/bin/true", added.SubItems(ScheduleList_Enum.ExePath).Text)
+        Assert.Equal(20, added.SubItems(ScheduleList_Enum.KeyID).Text.Length)
         Assert.Equal({"A", "New task"}, SavedTasks().Select(Function(r) r(ScheduleList_Enum.TaskName)).OrderBy(Function(n) n))
         WhenShown(Of frmEdit)(Sub(d) d.cmdCancel.PerformClick())
         f.AddNewToolStripMenuItem.PerformClick()
@@ -99,10 +99,10 @@ Public Class MainFormTests
     Public Sub DeleteRemovesOnlyTheSelectedTask()
         WriteTasks(Task("K1", "A"), Task("K2", "B"))
         Dim f = OpenMain()
-        f.ListView1.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(1).Text = "A").Selected = True
+        f.ListView1.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(ScheduleList_Enum.TaskName).Text = "A").Selected = True
         f.DeleteToolStripMenuItem.PerformClick()
         Assert.Equal({"K2"}, SavedTasks().Select(Function(r) r(ScheduleList_Enum.KeyID)))
-        Assert.Equal({"B"}, Column(f, 1))
+        Assert.Equal({"B"}, Column(f, ScheduleList_Enum.TaskName))
         f.Close()
     End Sub
 
@@ -174,11 +174,11 @@ Public Class MainFormTests
     Public Sub ColumnClickSortsAndASecondClickReverses()
         WriteTasks(Task("K1", "b"), Task("K2", "c"), Task("K3", "a"))
         Dim f = OpenMain()
-        Dim click = Sub() GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ListView1, {New ColumnClickEventArgs(1)})
+        Dim click = Sub() GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ListView1, {New ColumnClickEventArgs(ScheduleList_Enum.TaskName)})
         click()
-        Assert.Equal({"a", "b", "c"}, Column(f, 1))
+        Assert.Equal({"a", "b", "c"}, Column(f, ScheduleList_Enum.TaskName))
         click()
-        Assert.Equal({"c", "b", "a"}, Column(f, 1))
+        Assert.Equal({"c", "b", "a"}, Column(f, ScheduleList_Enum.TaskName))
         f.Close()
     End Sub
 
@@ -186,14 +186,14 @@ Public Class MainFormTests
     Public Sub RowsAreMatchedByKeyAndAnEmptyFileGetsTheTemplate()
         WriteTasks(Task("K1", "A", nextRun:="2099-01-02 00:00:00"), Task("K2", "B"))
         Dim f = OpenMain()
-        Assert.Equal({"B", "A"}, Column(f, 1))
+        Assert.Equal({"B", "A"}, Column(f, ScheduleList_Enum.TaskName))
         f.ListView1.Items(1).Selected = True
         f.DisableToolStripMenuItem.PerformClick()
         Assert.Equal({"Disabled", "Enabled"}, SavedTasks().Select(Function(r) r(ScheduleList_Enum.Enabled)))
         f.Close()
         File.WriteAllText(XmlPath, "<Table />")
         f = OpenMain()
-        Assert.Equal({"Double-Click Me"}, Column(f, 1))
+        Assert.Equal({"Double-Click Me"}, Column(f, ScheduleList_Enum.TaskName))
         f.Close()
         File.WriteAllText(XmlPath, "<Table />")
         Using New FileStream(XmlPath, FileMode.Open, FileAccess.Read, FileShare.Read)
