@@ -266,7 +266,7 @@ Public Class frmEdit
 
         Try
             ' The process name changes only when the chosen path points to an existing file.
-            If modBrowseFile.BrowseMeAFile0(OpenFileDialog1, txtTask, "*.exe", "") Then
+            If modBrowseFile.BrowseMeAFileConfirmed(OpenFileDialog1, txtTask, "*.exe", "") Then
                 Dim fInfo As System.IO.FileInfo = New System.IO.FileInfo(txtTask.Text)
                 If fInfo.Exists Then
                     lblProcessName.Text = fInfo.Name

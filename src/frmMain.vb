@@ -1,5 +1,5 @@
 Public Class frmMain
-    Private miSortColumnAccount As Integer = -1
+    Private miSortColumn As Integer = -1
     Private miSortColumnContact As Integer = -1
     Private CompareListView As System.Windows.Forms.ListView = New System.Windows.Forms.ListView
 
@@ -105,7 +105,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ShowNetTaskToRun()
+    Private Sub ShowNextTaskToRun()
         Dim NextDate As Date
         Dim MyNow As Date = Now
         ' Starts 991 years ahead so that any real future date is earlier and replaces it.
@@ -292,7 +292,7 @@ Public Class frmMain
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             GetStatusOfService()
-            ShowNetTaskToRun()
+            ShowNextTaskToRun()
             Me.lblNow.Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
             Me.lblNow.Invalidate()
         Catch ex As Exception
@@ -323,7 +323,7 @@ Public Class frmMain
         End Try
     End Sub
     Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
-        modControls.SortMyListViewFromColumn(ListView1, e, miSortColumnAccount, False)
+        modControls.SortMyListViewFromColumn(ListView1, e, miSortColumn, False)
     End Sub
 
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
@@ -421,7 +421,7 @@ Public Class frmMain
                                                         lItem.SubItems(modPrograms.ScheduleList_Enum.OnSaturdays).Text = "True")
 
 
-            ' Same format as Next Run, so ShowNetTaskToRun can parse it back with CDate. A date
+            ' Same format as Next Run, so ShowNextTaskToRun can parse it back with CDate. A date
             ' that is not after now, such as a past Once date, stays "" so the row is not run again.
             If tNext > Now Then GetMyNextRunDate = Format(tNext, "yyyy-MM-dd HH:mm:ss")
 

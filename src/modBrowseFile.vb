@@ -16,9 +16,9 @@ Module modBrowseFile
     ''' Returns True only when the user confirms a file; on cancel or any exception it returns False
     ''' and the text box is left unchanged.
     ''' </summary>
-    Public Function BrowseMeAFile0(ByVal MyOpenFileDialog As OpenFileDialog, ByRef MyTextBox As TextBox, Optional ByVal sDefault As String = "*.exe", Optional ByVal sDefaultFilename As String = "") As Boolean
+    Public Function BrowseMeAFileConfirmed(ByVal MyOpenFileDialog As OpenFileDialog, ByRef MyTextBox As TextBox, Optional ByVal sDefault As String = "*.exe", Optional ByVal sDefaultFilename As String = "") As Boolean
         Dim iResult As MsgBoxResult
-        BrowseMeAFile0 = False
+        BrowseMeAFileConfirmed = False
 
         Try
             'set initial directory for the file finder
@@ -69,7 +69,7 @@ Module modBrowseFile
             If iResult = MsgBoxResult.Ok Then
                 MyTextBox.Text = MyOpenFileDialog.FileName
 
-                BrowseMeAFile0 = True
+                BrowseMeAFileConfirmed = True
             End If
         Catch ex As Exception
             Debug.Print(ex.Message)

@@ -35,7 +35,7 @@ Module modSchedule
                 Case ScheduleCycle_enum.Weekly
                     NextRunDate = FindNextWeekDay(CDate(MyStartDate), CDate(MyTime), Day_Sunday, Day_Monday, Day_Tuesday, Day_Wednesday, Day_Thursday, Day_Friday, Day_Saturday)
                 Case ScheduleCycle_enum.Monthly
-                    NextRunDate = FindNexMonthtDay(CDate(MyStartDate), CDate(MyTime))
+                    NextRunDate = FindNextMonthDay(CDate(MyStartDate), CDate(MyTime))
             End Select
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -119,7 +119,7 @@ Module modSchedule
             Debug.Print(ex.Message)
         End Try
     End Function
-    Private Function FindNexMonthtDay(ByVal MyDate As Date, ByVal MyTime As Date) As DateTime
+    Private Function FindNextMonthDay(ByVal MyDate As Date, ByVal MyTime As Date) As DateTime
         'gets the next run day, incrementally adds a month until it is bigger than now then retuns that date
         Dim MyNextdate As DateTime
         Dim mydateTime As Date
@@ -134,7 +134,7 @@ Module modSchedule
                 MyNextdate = DateAdd(DateInterval.Month, iCount, mydateTime)
 
                 If MyNextdate > Now Then
-                    FindNexMonthtDay = MyNextdate
+                    FindNextMonthDay = MyNextdate
                     Exit For
                 End If
 
