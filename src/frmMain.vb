@@ -509,14 +509,14 @@ Public Class frmMain
         Try
             Dim ProccessPath As String = "C:\Zaldatia\QuateTor\installutil.exe"
             Dim ProccessArguments As String = "C:\Zaldatia\QuateTor\QuateTorService.exe"
+            Dim ShowWindow As Boolean = True
             Dim WaitForExit As Boolean = True
-            Dim WindowStyleHidden As Boolean = True
             Dim WorkingDirectory As String = "C:\Zaldatia\QuateTor"
             Dim ReturnResult As String = ""
             Dim ReturnText As String = ""
             ' The result and output text are not checked, so a failed install shows only in the
             ' service state label.
-            modWindows.RunMyProccess(ProccessPath, ProccessArguments, WaitForExit, WindowStyleHidden, WorkingDirectory, ReturnResult, ReturnText)
+            modWindows.RunMyProccess(ProccessPath, ProccessArguments, ShowWindow, WaitForExit, WorkingDirectory, ReturnResult, ReturnText)
         Catch ex As Exception
             Debug.Print(ex.Message)
         Finally
