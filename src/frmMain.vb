@@ -476,7 +476,7 @@ Public Class frmMain
         Try
 
             ' Passing True makes Shell wait until net start exits.
-            Dim tRet As Integer = Shell("net start QuateTorService", AppWinStyle.NormalFocus, True)
+            Shell("net start QuateTorService", AppWinStyle.NormalFocus, True)
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -486,7 +486,7 @@ Public Class frmMain
     Private Sub StopServiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopServiceToolStripMenuItem.Click
         Try
 
-            Dim tRet As Integer = Shell("net stop QuateTorService", AppWinStyle.NormalFocus, True)
+            Shell("net stop QuateTorService", AppWinStyle.NormalFocus, True)
 
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -528,7 +528,7 @@ Public Class frmMain
         Try
             ' installutil with /u removes the service registered from the same path used by
             ' Install.
-            Dim tRet As Integer = Shell("C:\Zaldatia\QuateTor\installutil /u C:\Zaldatia\QuateTor\QuateTorService.exe", AppWinStyle.NormalFocus, True)
+            Shell("C:\Zaldatia\QuateTor\installutil /u C:\Zaldatia\QuateTor\QuateTorService.exe", AppWinStyle.NormalFocus, True)
         Catch ex As Exception
             Debug.Print(ex.Message)
         End Try
