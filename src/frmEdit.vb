@@ -70,14 +70,11 @@ Public Class frmEdit
             Me.lblKeyID.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.KeyID).Text
             Me.lblProcessName.Text = lItem.SubItems(modPrograms.ScheduleList_Enum.ProcessName).Text
 
-            ' Must come back on before the call below, or GetNextRunDate does nothing and the
-            ' next-run label keeps its old text.
-            mbOkToLook = True
-            Call GetNextRunDate()
-
         Catch ex As Exception
             System.Diagnostics.Debug.Print(ex.Message)
-            ' Back on, so the next-run label still follows the controls after a bad stored value.
+        Finally
+            ' Must come back on before the call below, or GetNextRunDate does nothing and the
+            ' next-run label keeps its old text. In Finally, so a bad stored value gets it too.
             mbOkToLook = True
             Call GetNextRunDate()
         End Try
